@@ -1,0 +1,62 @@
+Partial Class frm_main
+    Inherits System.Windows.Forms.Form
+
+
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents qq_checkOpenCOM As System.Windows.Forms.CheckBox
+    Friend WithEvents btnGetDataFromEEPROM As System.Windows.Forms.Button
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents IGrid1 As TenTec.Windows.iGridLib.iGrid
+    Friend WithEvents IGrid1DefaultCellStyle As TenTec.Windows.iGridLib.iGCellStyle
+    Friend WithEvents IGrid1DefaultColHdrStyle As TenTec.Windows.iGridLib.iGColHdrStyle
+    Friend WithEvents IGrid1RowTextColCellStyle As TenTec.Windows.iGridLib.iGCellStyle
+    Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage4 As System.Windows.Forms.TabPage
+    Friend WithEvents grp_filterDate As System.Windows.Forms.GroupBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents dtp_fDate2 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtp_fDate1 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents check_fErr_3 As System.Windows.Forms.CheckBox
+    Friend WithEvents check_fErr_2 As System.Windows.Forms.CheckBox
+    Friend WithEvents check_fErr_1 As System.Windows.Forms.CheckBox
+    Friend WithEvents check_fErr_OK As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents nud_fNumber2 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nud_fNumber1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents check_filterNumber As System.Windows.Forms.CheckBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents check_filterDate As System.Windows.Forms.CheckBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents btnCopyList As System.Windows.Forms.Button
+    Friend WithEvents btnPrintList As System.Windows.Forms.Button
+    Friend WithEvents btnApplyFilter As System.Windows.Forms.Button
+    Friend WithEvents Button6 As System.Windows.Forms.Button
+    Friend WithEvents IGrid2 As TenTec.Windows.iGridLib.iGrid
+    Friend WithEvents IGrid2DefaultCellStyle As TenTec.Windows.iGridLib.iGCellStyle
+    Friend WithEvents IGrid2DefaultColHdrStyle As TenTec.Windows.iGridLib.iGColHdrStyle
+    Friend WithEvents IGrid2RowTextColCellStyle As TenTec.Windows.iGridLib.iGCellStyle
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents nfiMain As System.Windows.Forms.NotifyIcon
+    Friend WithEvents SerialPort1 As System.IO.Ports.SerialPort
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents FensterOeffnenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents BeendenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents txtDatIn As System.Windows.Forms.TextBox
+    Friend WithEvents Button5 As System.Windows.Forms.Button
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents cmbSerialPorts As System.Windows.Forms.ComboBox
+    Friend WithEvents iml32 As System.Windows.Forms.ImageList
+    Friend WithEvents check_fErr As System.Windows.Forms.CheckBox
+    Friend WithEvents btnKW1 As System.Windows.Forms.Button
+    Friend WithEvents prnt As System.Drawing.Printing.PrintDocument
+    Friend WithEvents prdlg As System.Windows.Forms.PrintDialog
+    Friend WithEvents cmbPrintFont As System.Windows.Forms.ComboBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+End Class
