@@ -163,6 +163,7 @@ Partial Public Class frm_main
         Me.TabControl1.Controls.Add(Me.TabPage3)
         Me.TabControl1.Controls.Add(Me.TabPage4)
         Me.TabControl1.Controls.Add(Me.TabPage6)
+        Me.TabControl1.ImageList = Me.iml32
         Me.TabControl1.ItemSize = New System.Drawing.Size(151, 15)
         Me.TabControl1.Location = New System.Drawing.Point(108, -10)
         Me.TabControl1.Name = "TabControl1"

@@ -193,7 +193,7 @@ Partial Public Class frm_main
         End If
     End Sub
 
-    Private Sub FensterOeffnenToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles FensterOeffnenToolStripMenuItem.Click
+    Private Sub FensterOeffnenToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles FensterOeffnenToolStripMenuItem.Click, WiederherstellenToolStripMenuItem.Click
         Show()
         Activate()
         WindowState = FormWindowState.Normal
@@ -585,6 +585,134 @@ Partial Public Class frm_main
     End Sub
 
     Private Sub prnt_BeginPrint(sender As System.Object, e As System.Drawing.Printing.PrintEventArgs) Handles prnt.BeginPrint
+    End Sub
+
+    ''' <summary>Shows the page of the selected navigation item: item n stands for page n.</summary>
+    Private Sub ButtonListBar1_Load(sender As System.Object, e As System.EventArgs) Handles ButtonListBar1.Load, ButtonListBar1.SelectedItemChanged
+        For n = 0 To ButtonListBar1.Items.Count - 1
+            If ButtonListBar1.Items(n).Selected Then TabControl1.SelectedIndex = n
+        Next
+    End Sub
+
+    ''' <summary>Puts the list as shown on the clipboard: the headers and every visible row, tab-separated.</summary>
+    Private Sub btnCopyList_Click(sender As System.Object, e As System.EventArgs) Handles btnCopyList.Click
+        Dim out As New StringBuilder
+        Dim cells(IGrid1.Cols.Count - 1) As String
+        For c = 0 To IGrid1.Cols.Count - 1
+            cells(c) = IGrid1.Cols(c).Text
+        Next
+        out.AppendLine(Join(cells, vbTab))
+        For row = 0 To IGrid1.Rows.Count - 1
+            If Not IGrid1.Rows(row).Visible Then Continue For
+            For c = 0 To IGrid1.Cols.Count - 1
+                cells(c) = IGrid1.Cells(row, c).Value
+            Next
+            out.AppendLine(Join(cells, vbTab))
+        Next
+        Clipboard.SetText(out.ToString)
+    End Sub
+
+    ''' <summary>
+    ''' Prints the visible rows under the column headers, as many as fit on a page; actPrintLine
+    ''' keeps the last row printed, so the next call goes on from there.
+    ''' </summary>
+    Private Sub prnt_PrintPage(sender As System.Object, e As System.Drawing.Printing.PrintPageEventArgs) Handles prnt.PrintPage
+        printingPage += 1
+        Dim y As Single = rand
+        e.Graphics.DrawString(Text, font2, Brushes.Black, rand, y)
+        y += font2.GetHeight(e.Graphics) * 1.5
+        Dim x As Single = rand
+        For c = 0 To IGrid1.Cols.Count - 1
+            e.Graphics.DrawString(IGrid1.Cols(c).Text, font3, Brushes.Black, x, y)
+            x += IGrid1.Cols(c).Width
+        Next
+        y += font3.GetHeight(e.Graphics)
+        Dim bottom As Single = e.PageBounds.Height - rand - 2 * font4.GetHeight(e.Graphics)
+        Do While actPrintLine < IGrid1.Rows.Count - 1 And y + font1.GetHeight(e.Graphics) <= bottom
+            actPrintLine += 1
+            If Not IGrid1.Rows(actPrintLine).Visible Then Continue Do
+            x = rand
+            For c = 0 To IGrid1.Cols.Count - 1
+                e.Graphics.DrawString(IGrid1.Cells(actPrintLine, c).Value, font1, Brushes.Black, x, y)
+                x += IGrid1.Cols(c).Width
+            Next
+            y += font1.GetHeight(e.Graphics)
+        Loop
+        e.Graphics.DrawString("- " & (printingPage + 1) & " -", font4, Brushes.Black, rand, bottom + font4.GetHeight(e.Graphics))
+        ' Further pages only while a visible row is left.
+        e.HasMorePages = False
+        For row = actPrintLine + 1 To IGrid1.Rows.Count - 1
+            If IGrid1.Rows(row).Visible Then e.HasMorePages = True
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Lists, per day selected in MonthCalendar1, the day's records and how many hold "N" in
+    ''' n-anst, n-kopf and n-herz. The records are read as btnApplyFilter reads them.
+    ''' </summary>
+    Private Sub MonthCalendar1_DateChanged(sender As System.Object, e As System.Windows.Forms.DateRangeEventArgs) Handles MonthCalendar1.DateChanged
+        check_filterDate.Checked = True
+        dtp_fDate1.Value = e.Start
+        dtp_fDate2.Value = e.End
+        btnApplyFilter_Click(sender, e)
+        ListBox1.Items.Clear()
+        For d = 0 To (e.End.Date - e.Start.Date).Days
+            Dim day = e.Start.Date.AddDays(d)
+            Dim count = 0, nAnst = 0, nKopf = 0, nHerz = 0
+            Dim idat As DateTime
+            For row = 0 To IGrid1.Rows.Count - 1
+                If Not DateTime.TryParse(IGrid1.Cells(row, "date").Value, idat) OrElse idat <> day Then Continue For
+                count += 1
+                If IGrid1.Cells(row, "n-anst").Value = "N" Then nAnst += 1
+                If IGrid1.Cells(row, "n-kopf").Value = "N" Then nKopf += 1
+                If IGrid1.Cells(row, "n-herz").Value = "N" Then nHerz += 1
+            Next
+            ListBox1.Items.Add(String.Format("{0:dd.MM.yyyy}{1,8}{2,8}{3,8}{4,8}", day, count, nAnst, nKopf, nHerz))
+        Next
+    End Sub
+
+    Private Sub btnCopyStatistik_Click(sender As System.Object, e As System.EventArgs) Handles btnCopyStatistik.Click
+        Clipboard.SetText(Join(ListBox1.Items.Cast(Of String).ToArray, vbNewLine))
+    End Sub
+
+    Private Sub Button8_Click(sender As System.Object, e As System.EventArgs) Handles Button8.Click
+        writeCOM(Chr(27) & "#")
+    End Sub
+
+    Private Sub Button7_Click(sender As System.Object, e As System.EventArgs) Handles Button7.Click
+        writeCOM(txtDEBUG.Text)
+    End Sub
+
+    Private Sub btnClearIncomingData_Click(sender As System.Object, e As System.EventArgs) Handles btnClearIncomingData.Click
+        txtDatIn.Clear()
+    End Sub
+
+    Private Sub cmbLangSel_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cmbLangSel.SelectedIndexChanged
+        Dim item As String = cmbLangSel.SelectedItem
+        selectLanguage(item.Substring(item.IndexOf("|||") + 3))
+    End Sub
+
+    Private Sub CheckBox2_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles CheckBox2.CheckedChanged
+        Label11.Visible = CheckBox2.Checked
+    End Sub
+
+    Private Sub Button2_Click(sender As System.Object, e As System.EventArgs) Handles Button2.Click
+        Process.Start(dataFolder)
+    End Sub
+
+    Private Sub btnShowHelp_Click(sender As System.Object, e As System.EventArgs) Handles btnShowHelp.Click
+        Process.Start(glob.appPath() & "help.pdf")
+    End Sub
+
+    Private Sub Button9_Click(sender As System.Object, e As System.EventArgs) Handles Button9.Click
+        selectLanguage(TextBox1.Text)
+    End Sub
+
+    ''' <summary>Writes the form's translation table for the language code in TextBox1 beside the program and opens it.</summary>
+    Private Sub Button10_Click(sender As System.Object, e As System.EventArgs) Handles Button10.Click
+        Dim file = glob.appPath() & "resource_" & TextBox1.Text & ".txt"
+        IO.File.WriteAllText(file, cls_langPara.createLanguageFile(Me), Encoding.UTF8)
+        Process.Start(file)
     End Sub
 
     Public Sub setfonts()
