@@ -81,6 +81,9 @@ Namespace stundata.vbAccelerator.Controls.ListBar
         End Sub
 
         Public Sub Clear()
+            For Each listItem In List
+                listItem.Button.Dispose()
+            Next
             List.Clear()
             m_Bar.Arrange()
         End Sub
