@@ -584,7 +584,9 @@ Partial Public Class frm_main
         End If
     End Sub
 
+    ''' <summary>Takes the fonts from the print font chosen now, not from the one at start.</summary>
     Private Sub prnt_BeginPrint(sender As System.Object, e As System.Drawing.Printing.PrintEventArgs) Handles prnt.BeginPrint
+        setfonts()
     End Sub
 
     ''' <summary>Shows the page of the selected navigation item: item n stands for page n.</summary>
@@ -672,6 +674,8 @@ Partial Public Class frm_main
     End Sub
 
     Private Sub btnCopyStatistik_Click(sender As System.Object, e As System.EventArgs) Handles btnCopyStatistik.Click
+        ' Until days are selected the list is empty, and Clipboard.SetText refuses an empty text.
+        If ListBox1.Items.Count = 0 Then Exit Sub
         Clipboard.SetText(Join(ListBox1.Items.Cast(Of String).ToArray, vbNewLine))
     End Sub
 
