@@ -32,6 +32,14 @@ Public Class EvaluationTests
         ClickOn(f.btnApplyFilter)
     End Sub
 
+    ''' <summary>A main window with the months written and 28.12.2026 to 04.01.2027 listed.</summary>
+    Shared Function OpenLoaded() As frm_main
+        Dim f = OpenMain()
+        WriteMonths(f)
+        ApplyFilter(f, New Date(2026, 12, 28), New Date(2027, 1, 4))
+        Return f
+    End Function
+
     Shared Function Row(f As frm_main, r As Integer) As String
         Return String.Join("|", Enumerable.Range(0, f.IGrid1.Cols.Count).Select(Function(c) f.IGrid1.Cells(r, c).Value))
     End Function
@@ -74,10 +82,8 @@ Public Class EvaluationTests
 
     <Fact>
     Sub ApplyFilterReadsTheMonthsOfTheRangeInBothLayouts()
-        Using f = OpenMain()
-            WriteMonths(f)
+        Using f = OpenLoaded()
             f.ButtonListBar1.Items(1).Selected = True
-            ApplyFilter(f, New Date(2026, 12, 28), New Date(2027, 1, 4))
             Assert.Equal({"1203", "1204", "1299", "1208", "1205"}, VisibleIds(f))
             Assert.Equal("0001203|30.12.2026|07:46:51|N|0.87 A|1.20s|N|1.04 A|3.52s|J", Row(f, 0))
             Assert.Equal("0001204|30.12.2026|06:58:30|J|1.30 A|2.00|J|1.00 A|3.00|J", Row(f, 1))
@@ -111,9 +117,7 @@ Public Class EvaluationTests
 
     <Fact>
     Sub ErrorFilterShowsTheRowsWithNInATickedColumn()
-        Using f = OpenMain()
-            WriteMonths(f)
-            ApplyFilter(f, New Date(2026, 12, 28), New Date(2027, 1, 4))
+        Using f = OpenLoaded()
             f.check_fErr.Checked = True
             Assert.Empty(VisibleIds(f))
             f.check_fErr_1.Checked = True
@@ -139,9 +143,7 @@ Public Class EvaluationTests
 
     <Fact>
     Sub F5ShowsFileAndLineOfTheCurrentRow()
-        Using f = OpenMain()
-            WriteMonths(f)
-            ApplyFilter(f, New Date(2026, 12, 28), New Date(2027, 1, 4))
+        Using f = OpenLoaded()
             Dim grid = f.IGrid1.Controls.OfType(Of DataGridView).Single
             grid.CurrentCell = grid.Rows(1).Cells(0)
             Dim message = AnswerDialog(Sub() f.GetType.GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance) _
@@ -152,9 +154,7 @@ Public Class EvaluationTests
 
     <Fact>
     Sub CopyListPutsTheHeadersAndTheVisibleRowsOnTheClipboard()
-        Using f = OpenMain()
-            WriteMonths(f)
-            ApplyFilter(f, New Date(2026, 12, 28), New Date(2027, 1, 4))
+        Using f = OpenLoaded()
             f.check_fErr.Checked = True
             f.check_fErr_2.Checked = True
             ClickOn(f.btnCopyList)
