@@ -20,7 +20,7 @@ Public Class cls_globPara
 
     Default Public Property Item(key As String, Optional defaultValue As String = "") As String
         Get
-            Dim value As String
+            Dim value As String = Nothing
             If m_content.TryGetValue(key, value) Then Return value
             Return defaultValue
         End Get

@@ -49,32 +49,6 @@ Public Class EvaluationTests
             .Select(Function(r) CStr(f.IGrid1.Cells(r, "id").Value).Substring(3)).ToArray
     End Function
 
-    ''' <summary>
-    ''' Runs act, which opens a modal dialog; a timer types answer into the dialog's text box, if it
-    ''' has one, and closes it with OK. Gives back the dialog's message, or Nothing if none opened.
-    ''' </summary>
-    Shared Function AnswerDialog(act As Action, Optional answer As String = "") As String
-        Dim message As String = Nothing
-        Using t As New Timer With {.Interval = 50}
-            AddHandler t.Tick,
-                Sub()
-                    Dim dlg = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(o) o.Modal)
-                    If dlg Is Nothing Then Return
-                    t.Stop()
-                    ' Mono's message box keeps its text in a field; the InputBox shows it in a label.
-                    Dim text = dlg.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-                    message = If(text Is Nothing, dlg.Controls.OfType(Of Label).First.Text, text.GetValue(dlg))
-                    For Each box In dlg.Controls.OfType(Of TextBox)
-                        box.Text = answer
-                    Next
-                    dlg.DialogResult = DialogResult.OK
-                End Sub
-            t.Start()
-            act()
-        End Using
-        Return message
-    End Function
-
     ''' <summary>The clipboard's text by lines: Mono's clipboard turns CR LF into LF.</summary>
     Shared Function ClipboardLines() As String()
         Return Clipboard.GetText.Split({vbCrLf, vbLf}, StringSplitOptions.None)
@@ -146,8 +120,7 @@ Public Class EvaluationTests
         Using f = OpenLoaded()
             Dim grid = f.IGrid1.Controls.OfType(Of DataGridView).Single
             grid.CurrentCell = grid.Rows(1).Cells(0)
-            Dim message = AnswerDialog(Sub() f.GetType.GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance) _
-                                                 .Invoke(f, {New KeyEventArgs(Keys.F5)}))
+            Dim message = AnswerDialog(Sub() PressKey(f, Keys.F5))
             Assert.Contains(lng("file") & ": " & f.getfilespec(12, 2026) & vbNewLine & lng("line") & ": 6", message)
         End Using
     End Sub

@@ -59,10 +59,9 @@ Public Class OptionsTests
     <Fact>
     Sub CtrlAltF6TogglesTheExpertGroup()
         Using f = OpenMain()
-            Dim press = Sub() f.GetType().GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {New KeyEventArgs(Keys.F6 Or Keys.Control Or Keys.Alt)})
-            press()
+            PressKey(f, Keys.F6 Or Keys.Control Or Keys.Alt)
             Assert.True(f.grpExpert.Visible)
-            press()
+            PressKey(f, Keys.F6 Or Keys.Control Or Keys.Alt)
             Assert.False(f.grpExpert.Visible)
         End Using
     End Sub

@@ -84,23 +84,6 @@ Public Class SerialTests
         If err IsNot Nothing Then Throw err
     End Sub
 
-    ''' <summary>Runs action and closes the message box it shows; gives the box's title.</summary>
-    Function MsgBoxTitleOf(action As Action) As String
-        Dim title As String = Nothing
-        Using tmr As New Timer With {.Interval = 200}
-            AddHandler tmr.Tick,
-                Sub()
-                    For Each frm In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
-                        title = frm.Text
-                        frm.Close()
-                    Next
-                End Sub
-            tmr.Start()
-            action()
-        End Using
-        Return title
-    End Function
-
     <Fact>
     Sub TickingTheBoxOpensThePortAndLocksTheChoiceUntilUnticked()
         Using f = OpenMain()
@@ -126,7 +109,7 @@ Public Class SerialTests
     Sub APortThatFailsToOpenIsReportedAndUnticksTheBox()
         Using f = OpenMain()
             f.cmbSerialPorts.Text = IO.Path.Combine(dir, "none")
-            Assert.NotNull(MsgBoxTitleOf(Sub() f.qq_checkOpenCOM.Checked = True))
+            Assert.NotNull(AnswerDialog(Sub() f.qq_checkOpenCOM.Checked = True))
             Assert.False(f.qq_checkOpenCOM.Checked)
             Assert.Equal(lng("tabButton0") & ": " & lng("OFF"), f.DatenempfangStatusToolStripMenuItem.Text)
             Assert.True(f.cmbSerialPorts.Enabled)
@@ -180,7 +163,7 @@ Public Class SerialTests
     <Fact>
     Sub WritingWithThePortClosedTellsSoAndSendsNothing()
         Using f = OpenMain()
-            Assert.Equal("STUN-Data", MsgBoxTitleOf(Sub() ClickOn(f.Button3)))
+            Assert.Equal(lng("MSG__errorSerialPortNotOpened"), AnswerDialog(Sub() ClickOn(f.Button3)))
             Assert.Equal("", Received())
         End Using
     End Sub

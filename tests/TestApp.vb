@@ -28,6 +28,37 @@ Module TestApp
         o.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(o, value)
     End Sub
 
+    ''' <summary>
+    ''' Runs act, which opens a modal dialog; a timer types answer into the dialog's text box, if it
+    ''' has one, and closes it with OK. Gives back the dialog's message, or Nothing if none opened.
+    ''' </summary>
+    Function AnswerDialog(act As Action, Optional answer As String = "") As String
+        Dim message As String = Nothing
+        Using t As New Timer With {.Interval = 50}
+            AddHandler t.Tick,
+                Sub()
+                    Dim dlg = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(o) o.Modal)
+                    If dlg Is Nothing Then Return
+                    t.Stop()
+                    ' Mono's message box keeps its text in a field; the InputBox shows it in a label.
+                    Dim text = dlg.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                    message = If(text Is Nothing, dlg.Controls.OfType(Of Label).First.Text, text.GetValue(dlg))
+                    For Each box In dlg.Controls.OfType(Of TextBox)
+                        box.Text = answer
+                    Next
+                    dlg.DialogResult = DialogResult.OK
+                End Sub
+            t.Start()
+            act()
+        End Using
+        Return message
+    End Function
+
+    ''' <summary>Raises KeyDown on the form as a key press does.</summary>
+    Sub PressKey(f As Form, key As Keys)
+        f.GetType().GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {New KeyEventArgs(key)})
+    End Sub
+
     Sub ClearData()
         If IO.Directory.Exists(DataFolder) Then IO.Directory.Delete(DataFolder, True)
         IO.Directory.CreateDirectory(DataFolder)
