@@ -3,12 +3,13 @@
 # stunning device on its serial cable. It builds the program, the stand-in (stubs/device) and the
 # pty library (stubs/ptyfix), joins the two by a socat pty pair, starts the stand-in on one end
 # with stubs/device/memory.txt and the program on the other, and stops socat and the stand-in when
-# the program ends. The stand-in prints every command it receives.
+# the program ends. The stand-in prints every command it receives. The program runs through
+# stubs/serialevents, which raises SerialPort.DataReceived where Mono does not.
 # Needs a display; without one: xvfb-run -a bash stubs/run-with-device.sh
 set -euo pipefail
 cd "$(dirname "$0")/.."
 out=src/bin/Debug/net48
-dotnet build src/stundata.vbproj -nologo -v q
+dotnet build stubs/serialevents/serialevents.vbproj -nologo -v q
 dotnet build stubs/device/device.vbproj -nologo -v q
 gcc -shared -fPIC -O2 -o "$out/ptyfix.so" stubs/ptyfix/ptyfix.c -ldl
 
@@ -29,4 +30,4 @@ mono stubs/device/bin/Debug/net48/device.exe "$pty/device" stubs/device/memory.t
 pids="$pids $!"
 # The program takes "/COM=" as its second argument and the port as its third; the first,
 # /debug_mode=on, shows the expert group with the command buttons.
-mono "$out/stundata.exe" /debug_mode=on /COM= "$pty/program" || true
+mono "$out/serialevents.exe" /debug_mode=on /COM= "$pty/program" || true

@@ -1,9 +1,9 @@
 Imports System.IO.Ports
-Imports System.Reflection
 
 ''' <summary>
 ''' The program's serial code through a real pty pair made by socat: the program gets one end,
-''' the test holds the device's end with its own SerialPort.
+''' the test holds the device's end with its own SerialPort. The stand-in stubs/serialevents raises
+''' DataReceived on the program's port, as Windows does and Mono does not.
 ''' </summary>
 Public Class SerialTests
     Implements IDisposable
@@ -14,6 +14,10 @@ Public Class SerialTests
     ReadOnly device As SerialPort
     ReadOnly cp850 As Text.Encoding = Text.Encoding.GetEncoding(850)
 
+    Shared Sub New()
+        serialevents.Launcher.StartWatching()
+    End Sub
+
     Sub New()
         IO.Directory.CreateDirectory(dir)
         Dim devEnd = IO.Path.Combine(dir, "dev")
@@ -22,7 +26,7 @@ Public Class SerialTests
         Do Until IO.File.Exists(devEnd) And IO.File.Exists(progEnd) Or Now > until
             Threading.Thread.Sleep(20)
         Loop
-        device = New SerialPort(devEnd)
+        device = New SerialPort(devEnd) With {.Encoding = cp850}
         device.Open()
     End Sub
 
@@ -42,47 +46,18 @@ Public Class SerialTests
 
     ''' <summary>What reaches the device's end until it has been quiet a while, as code page 850.</summary>
     Function Received() As String
-        Dim got As New List(Of Byte)
+        Dim got = ""
         Dim quiet = Now.AddMilliseconds(500)
         Do While Now < quiet
             Application.DoEvents()
             If device.BytesToRead > 0 Then
-                Dim b(device.BytesToRead - 1) As Byte
-                got.AddRange(b.Take(device.Read(b, 0, b.Length)))
+                got &= device.ReadExisting()
                 quiet = Now.AddMilliseconds(200)
             End If
             Threading.Thread.Sleep(10)
         Loop
-        Return cp850.GetString(got.ToArray())
+        Return got
     End Function
-
-    ''' <summary>
-    ''' Sends text from the device, then raises DataReceived as Windows does (Mono never does): from
-    ''' another thread, while this UI thread pumps messages for the handler's Invoke.
-    ''' </summary>
-    Sub DeviceSends(f As frm_main, text As String)
-        Dim bytes = cp850.GetBytes(text)
-        device.Write(bytes, 0, bytes.Length)
-        Dim until = Now.AddSeconds(5)
-        Do Until f.SerialPort1.BytesToRead = bytes.Length Or Now > until
-            Threading.Thread.Sleep(10)
-        Loop
-        Dim args = GetType(SerialDataReceivedEventArgs).GetConstructor(BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {GetType(SerialData)}, Nothing).Invoke({SerialData.Chars})
-        Dim err As Exception = Nothing
-        Dim t As New Threading.Thread(
-            Sub()
-                Try
-                    GetType(SerialPort).GetMethod("OnDataReceived", BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {args.GetType()}, Nothing).Invoke(f.SerialPort1, {args})
-                Catch ex As Exception
-                    err = ex
-                End Try
-            End Sub)
-        t.Start()
-        Do While t.IsAlive
-            Application.DoEvents()
-        Loop
-        If err IsNot Nothing Then Throw err
-    End Sub
 
     <Fact>
     Sub TickingTheBoxOpensThePortAndLocksTheChoiceUntilUnticked()
@@ -175,7 +150,7 @@ Public Class SerialTests
                      "Betäubungen am 02.12.2026", "0001208  08:15:32     J    1.30 A  2.00   N    1.00 A  3.00   J"}
         Using f = OpenWithPort()
             f.txtDatIn.Text = ""
-            DeviceSends(f, Chr(12) & String.Join(vbCrLf, lines.Take(3)) & vbCrLf & Chr(12) & Chr(0) & String.Join(vbCrLf, lines.Skip(3)) & vbCrLf & Chr(4))
+            device.Write(Chr(12) & String.Join(vbCrLf, lines.Take(3)) & vbCrLf & Chr(12) & Chr(0) & String.Join(vbCrLf, lines.Skip(3)) & vbCrLf & Chr(4))
             Assert.Equal(Chr(6), Received())
             Assert.Equal(String.Concat(lines.Select(Function(l) l & vbNewLine & vbNewLine)), f.txtDatIn.Text)
             Assert.Equal(lines.Take(1), IO.File.ReadAllLines(IO.Path.Combine(DataFolder, "2027$01.db")))
