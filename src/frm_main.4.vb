@@ -79,13 +79,14 @@ Partial Public Class frm_main
         ' The first line starting with "#flag" (case-insensitive) that has a colon after position
         ' 0 gives the trimmed text after that colon. An empty string means no match.
         flag = "#" & flag.ToLower
-        Dim sr = New IO.StreamReader(glob.appPath() & "resource_" & lng & ".ctf")
-        While Not sr.EndOfStream
-            Dim lin = sr.ReadLine()
-            If LCase(lin).StartsWith(flag) AndAlso lin.IndexOf(":") > 0 Then
-                Return lin.Substring(lin.IndexOf(":") + 1).Trim
-            End If
-        End While
+        Using sr = New IO.StreamReader(glob.appPath() & "resource_" & lng & ".ctf")
+            While Not sr.EndOfStream
+                Dim lin = sr.ReadLine()
+                If LCase(lin).StartsWith(flag) AndAlso lin.IndexOf(":") > 0 Then
+                    Return lin.Substring(lin.IndexOf(":") + 1).Trim
+                End If
+            End While
+        End Using
         Return ""
     End Function
 
@@ -241,6 +242,8 @@ Partial Public Class frm_main
     End Sub
 
     Sub searchDataStick()
+        ' Unticking closes the port through checkOpenCOM_CheckedChanged, so ticking it again opens it.
+        qq_checkOpenCOM.Checked = False
         If SerialPort1.IsOpen Then SerialPort1.Close()
         cmbSerialPorts.Text = ""
         frm_status.Show()
@@ -249,7 +252,12 @@ Partial Public Class frm_main
         For Each spo In IO.Ports.SerialPort.GetPortNames
             frm_status.Label1.Text = lng("MSG__searchMS_searching", spo)
             SerialPort1.PortName = spo
-            SerialPort1.Open()
+            Try
+                SerialPort1.Open()
+            Catch
+                ' A port that cannot be opened, such as one in use by another program, is skipped.
+                Continue For
+            End Try
             ' A single space makes stickSuchMode non-empty, so DataReceived routes the reply here.
             stickSuchMode = " "
             writeCOM(Chr(27) + "?")

@@ -135,6 +135,49 @@ Public Class SerialTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' The probe tries every port that SerialPort.GetPortNames lists, so the test lists its own in
+    ''' /dev: a file that no serial port opens, then a link to the program's end of the pty pair.
+    ''' </summary>
+    <Fact>
+    Sub TheProbeSkipsAPortItCannotOpenAndTheDownloadGoesToThePortItFinds()
+        Dim broken = "/dev/ttyUSB" & Guid.NewGuid.ToString("N")
+        Dim listed = "/dev/ttyUSB" & Guid.NewGuid.ToString("N")
+        IO.File.WriteAllText(broken, "")
+        Try
+            Using f = OpenWithPort()
+                f.CheckBox2.Checked = True
+                Assert.Equal(lng("MSG__searchMS_Failed"), AnswerDialog(Sub() ClickOn(f.btnGetDataFromEEPROM)))
+                Assert.False(Application.OpenForms.Cast(Of Form).Any(Function(o) o.Name = "frm_status" AndAlso o.Visible))
+                Assert.False(f.qq_checkOpenCOM.Checked)
+                Assert.False(f.SerialPort1.IsOpen)
+
+                Process.Start(New ProcessStartInfo("ln", $"-s {progEnd} {listed}") With {.UseShellExecute = False}).WaitForExit()
+                f.cmbSerialPorts.Text = progEnd
+                f.qq_checkOpenCOM.Checked = True
+                Dim probe = Threading.Tasks.Task.Run(
+                    Function()
+                        Dim until = Now.AddSeconds(10)
+                        Do Until device.BytesToRead >= 2 Or Now > until
+                            Threading.Thread.Sleep(10)
+                        Loop
+                        Dim asked = device.ReadExisting()
+                        device.Write("STUN ets" & vbCrLf)
+                        Return asked
+                    End Function)
+                Assert.Equal(lng("MSG__searchMS_Found", " STUN ets", listed), AnswerDialog(Sub() ClickOn(f.btnGetDataFromEEPROM)))
+                Assert.Equal(Chr(27) & "?", probe.Result)
+                Assert.Equal(Chr(27) & "#", Received())
+                Assert.True(f.qq_checkOpenCOM.Checked)
+                Assert.Equal(listed, f.SerialPort1.PortName)
+                f.SerialPort1.Close()
+            End Using
+        Finally
+            IO.File.Delete(broken)
+            IO.File.Delete(listed)
+        End Try
+    End Sub
+
     <Fact>
     Sub WritingWithThePortClosedTellsSoAndSendsNothing()
         Using f = OpenMain()
