@@ -54,7 +54,7 @@ Public Class cls_langPara
 
             ' An unknown key returns "<LNG:key>", so gaps show on screen instead of throwing.
             If m_content.TryGetValue(UCase(key), line) Then
-                translation = line(6)
+                translation = line(cLangFileFields.qTranslation)
                 'replace ||| with newline in translation
                 translation = translation.Replace("|||", vbNewLine)
 
@@ -87,7 +87,7 @@ Public Class cls_langPara
     End Function
 
     Public Shared Function getLangFileHeader() As String
-        Dim header(8) As String
+        Dim header(cLangFileFields.qModDat) As String
         For field As cLangFileFields = cLangFileFields.qID To cLangFileFields.qModDat
             header(field) = field.ToString
         Next
@@ -137,7 +137,7 @@ Public Class cls_langPara
             End If
             ' A row with an empty form field is keyed by its element name alone; otherwise the key
             ' is FORM__ELEMENT. Lookups uppercase too, so keys are case-insensitive.
-            Dim key As String = UCase(e(2) + If(e(2) = "", "", "__") + e(5))
+            Dim key As String = UCase(e(cLangFileFields.qForm) + If(e(cLangFileFields.qForm) = "", "", "__") + e(cLangFileFields.qElementName))
             m_content.Item(key) = e
         Next
         ' The checksum Mod 1337 must equal the number of distinct keys; duplicate keys overwrite
@@ -159,7 +159,7 @@ Public Class cls_langPara
             ' Errors are swallowed per control, so one failing control does not stop the rest.
             Try
                 If m_content.TryGetValue(key + UCase(subctrl.Name), current) Then
-                    subctrl.Text = current(6).Replace("|||", vbNewLine)
+                    subctrl.Text = current(cLangFileFields.qTranslation).Replace("|||", vbNewLine)
                 End If
             Catch
             End Try
@@ -176,7 +176,7 @@ Public Class cls_langPara
     Public Shared Sub recursive_createLanguageFile(frm As Forms.Form, ctrl As Forms.Control, out As System.Text.StringBuilder)
         ' The array is reused for every control, and fields that are never set are written as
         ' empty.
-        Dim co(8) As String
+        Dim co(cLangFileFields.qModDat) As String
         For Each subctrl As Forms.Control In ctrl.Controls
             If subctrl.Controls.Count > 0 Then recursive_createLanguageFile(frm, subctrl, out)
             Try
@@ -185,7 +185,7 @@ Public Class cls_langPara
                 co(cLangFileFields.qElementTyp) = subctrl.GetType.Name
                 co(cLangFileFields.qModDat) = Now.ToString("yyyy-MM-dd HH:mm:ss")
                 ' Newlines become "|||" so each text stays on one line of the file.
-                co(6) = subctrl.Text.Replace(vbNewLine, vbLf).Replace(vbLf, "|||")
+                co(cLangFileFields.qTranslation) = subctrl.Text.Replace(vbNewLine, vbLf).Replace(vbLf, "|||")
                 out.AppendLine(Join(co, vbTab))
             Catch
             End Try
