@@ -33,7 +33,7 @@ Public Class cls_globPara
         Return fp(My.Computer.FileSystem.GetParentPath(Application.ExecutablePath))
     End Function
 
-    Public Function fp(path As String, Optional fileName As String = "")
+    Public Function fp(path As String, Optional fileName As String = "") As String
         Return path + IIf(path.EndsWith("\"), "", "\") + fileName
     End Function
 

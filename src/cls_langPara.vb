@@ -74,11 +74,11 @@ Public Class cls_langPara
         Return fp(My.Computer.FileSystem.GetParentPath(Forms.Application.ExecutablePath))
     End Function
 
-    Public Function fp(path As String, Optional fileName As String = "")
+    Public Function fp(path As String, Optional fileName As String = "") As String
         Return path + IIf(path.EndsWith("\"), "", "\") + fileName
     End Function
 
-    Public Function fpUNIX(path As String, Optional fileName As String = "")
+    Public Function fpUNIX(path As String, Optional fileName As String = "") As String
         Return path + IIf(path.EndsWith("/"), "", "/") + fileName
     End Function
 

@@ -1,8 +1,3 @@
-Imports Microsoft.VisualBasic.FileIO
-Imports TenTec.Windows
-Imports TenTec.Windows.iGridLib
-Imports System.Resources
-Imports System.Runtime.InteropServices
 Partial Public Class frm_main
     Inherits System.Windows.Forms.Form
 
@@ -52,7 +47,7 @@ Partial Public Class frm_main
         ' from which the user can copy.
         If e.KeyCode = Keys.F5 Then
             MsgBox(IGrid1.CurRow.Tag & _
-                                   vbCrLf & vbCrLf & app_main.lng("MSG__pressCTRLCToCopy"), MsgBoxStyle.Information, app_main.lng("MSGTITLE__lineInfo"))
+                                   vbCrLf & vbCrLf & lng("MSG__pressCTRLCToCopy"), MsgBoxStyle.Information, lng("MSGTITLE__lineInfo"))
         End If
     End Sub
 

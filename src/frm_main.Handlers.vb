@@ -1,5 +1,4 @@
 Imports stundata.vbAccelerator.Controls.ListBar
-Imports System.Runtime.InteropServices
 Imports System.Text
 
 Partial Public Class frm_main
@@ -187,7 +186,7 @@ Partial Public Class frm_main
         Return dataFolder & year.ToString("0000") & "$" & mon.ToString("00") & ".db"
     End Function
 
-    Private Sub Form1_Shown(sender As Object, e As System.EventArgs) Handles Me.Shown
+    Private Sub frm_main_Shown(sender As Object, e As System.EventArgs) Handles Me.Shown
         If hideForm Then
             Hide()
             hideForm = False
@@ -326,7 +325,7 @@ Partial Public Class frm_main
     Private Sub SerialPort1_DataReceived(sender As System.Object, e As System.IO.Ports.SerialDataReceivedEventArgs) Handles SerialPort1.DataReceived
         Dim buf(SerialPort1.BytesToRead - 1) As Byte
         SerialPort1.Read(buf, 0, buf.Length)
-        Dim windowEncoding As System.Text.Encoding = System.Text.Encoding.GetEncoding("ibm850")
+        Dim deviceEncoding As System.Text.Encoding = System.Text.Encoding.GetEncoding("ibm850")
 
         For n = 0 To buf.Length - 1
             If buf(n) = 10 Or buf(n) = 13 Then
@@ -349,9 +348,9 @@ Partial Public Class frm_main
                 ' While a port probe is running, stickSuchMode is non-empty, and received text
                 ' goes into it instead of the line buffer.
                 If stickSuchMode <> "" Then
-                    stickSuchMode += windowEncoding.GetChars(buf, n, 1)(0)
+                    stickSuchMode += deviceEncoding.GetChars(buf, n, 1)(0)
                 Else
-                    inputBuffer += windowEncoding.GetChars(buf, n, 1)(0)
+                    inputBuffer += deviceEncoding.GetChars(buf, n, 1)(0)
                 End If
             End If
         Next
@@ -414,7 +413,7 @@ Partial Public Class frm_main
         IGrid1.ResumeLayout()
     End Sub
 
-    Sub readStunData([fileSpec] As String)
+    Sub readStunData(fileSpec As String)
         If Not IO.File.Exists(fileSpec) Then Exit Sub
         Dim alldat = IO.File.ReadAllLines(fileSpec)
         Dim act_date = ""

@@ -66,7 +66,7 @@ Partial Public Class frm_main
     Friend WithEvents btnShowHelp As System.Windows.Forms.Button
     Friend WithEvents Label15 As System.Windows.Forms.Label
 
-    Private printingPage As Integer   ' Page Nuumer for laoding text buffer
+    Private printingPage As Integer   ' page being printed, from 0
     Private font1 As Font   ' used Fonts while printing
     Private font2 As Font
     Private font3 As Font
@@ -76,7 +76,7 @@ Partial Public Class frm_main
     Private inBuf As String                     ' Eingangsbuffer
     ' --------------------------------------------
 
-    Private hideForm As Object = True           ' versteckt die Form zu Beginn
+    Private hideForm As Boolean = True          ' versteckt die Form zu Beginn
     ''' <summary>
     ''' Starts as an empty string rather than Nothing, so reading Length or calling string methods
     ''' on it before the first character arrives does not throw.
