@@ -1,5 +1,3 @@
-Imports System.Drawing.Printing
-
 Partial Public Class frm_main
     Inherits System.Windows.Forms.Form
 
